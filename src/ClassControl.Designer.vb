@@ -1,0 +1,7 @@
+Partial Class ClassControl
+    Inherits System.Windows.Forms.UserControl
+
+    Public Overridable Sub InitializeComponent()
+
+    End Sub
+End Class

@@ -1,0 +1,126 @@
+Option Strict On
+Option Explicit On
+
+
+Namespace My.Resources
+    
+    '''<summary>
+    '''  A strongly-typed resource class, for looking up localized strings, etc.
+    '''</summary>
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "2.0.0.0"), _
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(), _
+     Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+    Friend Module Resources
+
+        Private resourceMan As Global.System.Resources.ResourceManager
+
+        Private resourceCulture As Global.System.Globalization.CultureInfo
+
+        '''<summary>
+        '''  Returns the cached ResourceManager instance used by this class.
+        '''</summary>
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
+        Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+            Get
+                If Object.ReferenceEquals(resourceMan, Nothing) Then
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("_4eClassCreator.Resources", GetType(Resources).Assembly)
+                    resourceMan = temp
+                End If
+                Return resourceMan
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Overrides the current thread's CurrentUICulture property for all
+        '''  resource lookups using this strongly typed resource class.
+        '''</summary>
+        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
+        Friend Property Culture() As Global.System.Globalization.CultureInfo
+            Get
+                Return resourceCulture
+            End Get
+            Set(ByVal value As Global.System.Globalization.CultureInfo)
+                resourceCulture = value
+            End Set
+        End Property
+
+        Friend ReadOnly Property attacktemplate_html() As String
+            Get
+                Return ResourceManager.GetString("attacktemplate_html", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property boxtemplate_html() As String
+            Get
+                Return ResourceManager.GetString("boxtemplate_html", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property class_css() As String
+            Get
+                Return ResourceManager.GetString("class_css", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property classpowerstemplate() As String
+            Get
+                Return ResourceManager.GetString("classpowerstemplate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property classtemplate_html() As String
+            Get
+                Return ResourceManager.GetString("classtemplate_html", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property power_css() As String
+            Get
+                Return ResourceManager.GetString("power_css", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property powerboxtemplate() As String
+            Get
+                Return ResourceManager.GetString("powerboxtemplate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property powercardtemplate_css() As String
+            Get
+                Return ResourceManager.GetString("powercardtemplate_css", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property powercardtemplate_html() As String
+            Get
+                Return ResourceManager.GetString("powercardtemplate_html", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property powertemplate_html() As String
+            Get
+                Return ResourceManager.GetString("powertemplate_html", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property textattacktemplate() As String
+            Get
+                Return ResourceManager.GetString("textattacktemplate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property textboxtemplate() As String
+            Get
+                Return ResourceManager.GetString("textboxtemplate", resourceCulture)
+            End Get
+        End Property
+
+        Friend ReadOnly Property texttemplate() As String
+            Get
+                Return ResourceManager.GetString("texttemplate", resourceCulture)
+            End Get
+        End Property
+    End Module
+End Namespace
