@@ -36,6 +36,11 @@ Public Class PDFHandler
 
   Public Sub BuildPDF()
     Dim ThisPage As PdfSharp.Pdf.PdfPage = PDF.AddPage()
+    ' The page's own size in points, a half-inch margin on each side and a small gap between cards.
+    PageSize = New Size(ThisPage.Width.Point, ThisPage.Height.Point)
+    Margins = New Size(36, 36)
+    Gap = 8
+    PageSizeWithMargin = PageSize - Margins - Margins
     Dim G As PdfSharp.Drawing.XGraphics = PdfSharp.Drawing.XGraphics.FromPdfPage(ThisPage)
     G.SmoothingMode = PdfSharp.Drawing.XSmoothingMode.None
     ' The grid is sized from the first image, so Elements must not be empty and every image is
@@ -45,7 +50,9 @@ Public Class PDFHandler
     Dim CurrentItem As Integer = 0
     Dim I, J As Integer
     For Each current As Image In Elements
-      Dim CurrentImg As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromGdiPlusImage(current)
+      Dim PNG As New IO.MemoryStream
+      current.Save(PNG, Imaging.ImageFormat.Png)
+      Dim CurrentImg As PdfSharp.Drawing.XImage = PdfSharp.Drawing.XImage.FromStream(PNG)
       CurrentImg.Interpolate = True
       G.DrawImage(CurrentImg, Margins.Width + I * ElementSpacing.Width, Margins.Height + J * ElementSpacing.Height)
       CurrentItem += 1 : I += 1

@@ -29,16 +29,17 @@ Public Class PowerCreator
             flp_PowerControls.Controls.RemoveAt(0)
         End While
 
-        ' Fill the panel from PowerControls, then size and configure each control to the panel
-        ' width.
+        ' Size and configure each control to the panel width, then fill the panel from
+        ' PowerControls: Mono raises a control's Load as soon as it is added, even to the hidden
+        ' panel, and the secondary and tertiary attacks' Load needs their title bars.
         RegisterPowerControls()
-        For Each pc As PowerControl In PowerControls
-            flp_PowerControls.Controls.Add(pc)
-        Next
-
-        For Each pc As Object In flp_PowerControls.Controls
+        For Each pc As Object In PowerControls
             pc.Width = flp_PowerControls.Width - 28
             pc.Configure()
+        Next
+
+        For Each pc As PowerControl In PowerControls
+            flp_PowerControls.Controls.Add(pc)
         Next
         flp_PowerControls.Show()
         timer_CheckHTML.Start()

@@ -112,6 +112,20 @@ Public Class TargetHelper
             Next
         End If
     End Sub
+    ''' <summary>
+    ''' A click starts the blast preview from the clicked square's centre, in pn_Board
+    ''' coordinates as SquareMove uses them; the next click ends it.
+    ''' </summary>
+    Private Sub SquareClicked(ByVal sender As Object, ByVal e As System.EventArgs)
+        If DoBlast Then
+            DoBlast = False
+        Else
+            StartSquare = sender
+            StartMousePosition = New Point(StartSquare.Left + (StartSquare.Width / 2), StartSquare.Top + (StartSquare.Height / 2))
+            DoBlast = True
+        End If
+    End Sub
+
     Private Sub SizeTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim radius As Point
         Dim size As Point

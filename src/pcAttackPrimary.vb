@@ -603,7 +603,7 @@ Public Class pcAttackPrimary
             ' Text, so the flag can go through AddControlDataString like the real controls.
             Dim tButton As New Button
             tButton.Name = "Enabled"
-            tButton.Text = Me.isDisabled()
+            tButton.Text = Me.isDisabled
             XMLBuilder.AddControlDataString(tButton)
 
         End If

@@ -39,6 +39,14 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8580/version.txt")> _
+        Public ReadOnly Property VersionCheckURL() As String
+            Get
+                Return CType(Me("VersionCheckURL"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
