@@ -1,5 +1,3 @@
-Imports PdfSharp.Pdf.IO
-
 ''' <summary>
 ''' The Power Card Creator: labels, card HTML from the built-in and a loaded template, and the
 ''' PDF and text exports.

@@ -1,5 +1,3 @@
-Imports System.Net
-
 ''' <summary>
 ''' The start, Help, About and the version check.
 ''' </summary>
