@@ -20,13 +20,7 @@ Public Class PowerTests
         Assert.True(Panel(Of pcAttackTertiary).isDisabled)
         FillPower(Window.flp_PowerControls.Controls, "Flame Bolt", "Daily")
 
-        Dim file As String = Path.Combine(Folder, "flamebolt.4ep")
-        Dim power As New ClassXMLHandler
-        power.Initialise(False, True)
-        For Each pc As PowerControl In Window.flp_PowerControls.Controls
-            power = pc.ToXML(power)
-        Next
-        power.Commit(file)
+        Dim file As String = SavePowerControls(Window.flp_PowerControls.Controls, "flamebolt.4ep")
 
         Window.DoNew()
         Dim loaded As New ClassXMLHandler

@@ -22,10 +22,17 @@ Module Support
         FillPower(Core.PowerControls, name, frequency)
         Dim second As pcAttackSecondary = Core.PowerControls.OfType(Of pcAttackSecondary).Single
         second.isDisabled = Not secondary
-        Dim file As String = Path.Combine(Folder, Core.CreateValidFileName(name).ToLower & ".4ep")
+        Return SavePowerControls(Core.PowerControls, Core.CreateValidFileName(name).ToLower & ".4ep")
+    End Function
+
+    ''' <summary>
+    ''' Saves the controls' values to a file of that name in Folder, as Save Power does.
+    ''' </summary>
+    Function SavePowerControls(ByVal controls As IEnumerable, ByVal name As String) As String
+        Dim file As String = Path.Combine(Folder, name)
         Dim power As New ClassXMLHandler
         power.Initialise(False, True)
-        For Each pc As PowerControl In Core.PowerControls
+        For Each pc As PowerControl In controls
             power = pc.ToXML(power)
         Next
         power.Commit(file)
