@@ -165,8 +165,7 @@ Public Class ClassCreator
             Dim SaveFileDialog As New SaveFileDialog
             SaveFileDialog.FileName = CreateValidFileName(GeneralString).ToLower + ".4ec"
             SaveFileDialog.Filter = "4th Edition Class (*.4ec)|*.4ec|All Files (*.*)|*.*"
-            SaveFileDialog.ShowDialog()
-            If SaveFileDialog.FileName.Length > 0 Then
+            If SaveFileDialog.ShowDialog() = DialogResult.OK AndAlso SaveFileDialog.FileName.Length > 0 Then
                 Dim xh As New ClassXMLHandler
                 Call xh.Initialise(True, False)
                 Dim C As ClassControl
