@@ -15,6 +15,11 @@ Public Class ClassControl
     End Sub
 
     Public Sub ToggleActive()
+        ' Mono lays out a scrolled list wrongly when a section's height changes, so the list goes
+        ' to the top for the change and is then scrolled back.
+        Dim flp As ScrollableControl = Parent
+        Dim at As Point = flp.AutoScrollPosition
+        flp.AutoScrollPosition = New Point(0, 0)
         ' isActive doubles as the saved expanded height; 0 means expanded.
         If isActive = 0 Then
             isActive = Height
@@ -24,6 +29,7 @@ Public Class ClassControl
             Height = isActive
             isActive = 0
         End If
+        flp.AutoScrollPosition = New Point(-at.X, -at.Y)
     End Sub
 
     Public Sub ToggleEnable()

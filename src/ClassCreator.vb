@@ -34,7 +34,9 @@ Public Class ClassCreator
         DragPanel = New PictureBox
         ' DragTimer is WithEvents, so assigning a new Timer moves the DragTick handler onto it.
         DragTimer = New Timer
-        ' The panel is hidden while its controls are rebuilt.
+        ' The panel is hidden while its controls are rebuilt. Mono lays out a scrolled list wrongly
+        ' while it is rebuilt, so it goes to the top first.
+        flp_ClassControls.AutoScrollPosition = New Point(0, 0)
         flp_ClassControls.Hide()
         While flp_ClassControls.Controls.Count > 0
             flp_ClassControls.Controls.RemoveAt(0)

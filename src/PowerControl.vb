@@ -19,6 +19,11 @@ Public Class PowerControl : Inherits UserControl
     End Sub
 
     Public Sub ToggleActive()
+        ' Mono lays out a scrolled list wrongly when a panel's height changes, so the list goes to
+        ' the top for the change and is then scrolled back.
+        Dim flp As ScrollableControl = Me.Parent
+        Dim at As Point = flp.AutoScrollPosition
+        flp.AutoScrollPosition = New Point(0, 0)
         If Me.isActive = 0 Then
             Me.isActive = Me.Height
             ' Collapsed height is the title bar plus 4 pixels, e.g. 32 + 4 = 36.
@@ -27,6 +32,7 @@ Public Class PowerControl : Inherits UserControl
             Me.Height = Me.isActive
             Me.isActive = 0
         End If
+        flp.AutoScrollPosition = New Point(-at.X, -at.Y)
     End Sub
 
     Public Sub ToggleEnable()

@@ -22,6 +22,8 @@ Public Class PowerCreator
         'Run any time we want to start a new power
         'Add blank power controls
         timer_CheckHTML.Stop()
+        ' Mono lays out a scrolled list wrongly while it is rebuilt, so it goes to the top first.
+        flp_PowerControls.AutoScrollPosition = New Point(0, 0)
         flp_PowerControls.Hide()
         wb_PowerHTML.DocumentText = ""
 

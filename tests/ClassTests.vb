@@ -80,6 +80,16 @@ Public Class ClassTests
     End Function
 
     <Fact>
+    Sub ALevelOpenedWhileScrolledKeepsTheSectionsInOrder()
+        Window.DoNew()
+        Window.Show()
+        Window.flp_ClassControls.AutoScrollPosition = New Point(0, 100000)
+        Section(Of ccPowers)("Level 20").ToggleActive()
+        AssertInOrderFromTheTop(Window.flp_ClassControls)
+        Window.Hide()
+    End Sub
+
+    <Fact>
     Sub SavedClassLoadsEverySectionAndPowerBack()
         Window.DoNew()
         Window.Show()

@@ -49,6 +49,19 @@ Public Class PowerTests
     End Sub
 
     <Fact>
+    Sub NewPowerAndAFoldedPanelKeepThePanelsInOrderWhenScrolled()
+        Window.DoNew()
+        Window.Show()
+        Window.flp_PowerControls.AutoScrollPosition = New Point(0, 100000)
+        Window.DoNew()
+        AssertInOrderFromTheTop(Window.flp_PowerControls)
+        Window.flp_PowerControls.AutoScrollPosition = New Point(0, 100000)
+        Panel(Of pcAttackPrimary).ToggleActive()
+        AssertInOrderFromTheTop(Window.flp_PowerControls)
+        Window.Hide()
+    End Sub
+
+    <Fact>
     Sub PreviewAndHTMLExportHoldEveryFilledField()
         Window.DoNew()
         Window.Show()

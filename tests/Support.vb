@@ -98,6 +98,19 @@ Module Support
         target.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {sender, If(e, EventArgs.Empty)})
     End Sub
 
+    ''' <summary>
+    ''' Scrolls a panel list back to the top, as a user would, and checks that its panels stand
+    ''' one below another from there.
+    ''' </summary>
+    Sub AssertInOrderFromTheTop(ByVal list As ScrollableControl)
+        list.AutoScrollPosition = New Point(0, 0)
+        Dim above As Integer = 0
+        For Each panel As Control In list.Controls
+            Assert.True(panel.Top >= above, panel.Name & " stands at " & panel.Top & ", above " & above)
+            above = panel.Bottom
+        Next
+    End Sub
+
     Sub Pump(Optional ByVal milliseconds As Integer = 300)
         Dim until As Date = Now.AddMilliseconds(milliseconds)
         While Now < until
