@@ -39,7 +39,7 @@ Public Class ClassCreator
         flp_ClassControls.AutoScrollPosition = New Point(0, 0)
         flp_ClassControls.Hide()
         While flp_ClassControls.Controls.Count > 0
-            flp_ClassControls.Controls.RemoveAt(0)
+            flp_ClassControls.Controls(0).Dispose()
         End While
         RegisterClassControls()
         Dim newCC As ClassControl
@@ -68,7 +68,7 @@ Public Class ClassCreator
             End If
         Next
         While flp_PowerScraps.Controls.Count > 0
-            flp_PowerScraps.Controls.RemoveAt(0)
+            flp_PowerScraps.Controls(0).Dispose()
         End While
         flp_ClassControls.Show()
     End Sub
@@ -143,12 +143,16 @@ Public Class ClassCreator
     Private Sub LoadClassToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadClassToolStripMenuItem.Click
         Dim FilePicker As New OpenFileDialog
         FilePicker.Filter = "4th Edition Class (*.4ec)|*.4ec|All Files (*.*)|*.*"
-        FilePicker.ShowDialog()
+        If FilePicker.ShowDialog() <> DialogResult.OK Then Exit Sub
         If FilePicker.FileName.Length > 0 And My.Computer.FileSystem.FileExists(FilePicker.FileName) Then
             ' All sections are reset to defaults first, so each FromXML fills a fresh control.
             DoNew()
             Dim xh As New ClassXMLHandler
             xh.Load(FilePicker.FileName)
+            If xh.LoadError Then
+                MsgBox("An error occurred while trying to load the class.", MsgBoxStyle.Critical, Application.Name)
+                Exit Sub
+            End If
             Dim c As ClassControl
             For Each c In flp_ClassControls.Controls
                 Call c.FromXML(xh)
@@ -213,9 +217,9 @@ Public Class ClassCreator
                         For Each c In flp_ClassControls.Controls
                             exporttext = c.ToHTML(exporttext)
                         Next
-                        Dim s As New IO.StreamWriter(SaveFileDialog.FileName, True)
-                        s.Write(exporttext)
-                        s.Close()
+                        Using s As New IO.StreamWriter(SaveFileDialog.FileName, True)
+                            s.Write(exporttext)
+                        End Using
                     Case "PDF"
                     Case "Text"
                 End Select

@@ -76,8 +76,8 @@ Public Class ClassXMLHandler
         Dim txr As New XmlDocument
         txr.LoadXml(InputXML)
         Dim ptr As XmlElement
-        'start from the first child of the doc (ie. the custom data root) rather than the root itself as we're using doc.import which copies the root node
-        ptr = txr.FirstChild
+        'start from the document element (ie. the custom data root), past any XML declaration, as we're using doc.import which copies the root node
+        ptr = txr.DocumentElement
 
         ' ImportNode deep-copies the node into this document, because a node owned by txr cannot
         ' be appended here directly.
@@ -130,12 +130,14 @@ Public Class ClassXMLHandler
 
         Dim XmlMs As New MemoryStream()
         XMLData.Save(XmlMs)
+        XmlMs.Position = 0
         If filename.Length > 0 Then XMLData.Save(filename)
         XMLData = Nothing
         XMLData = New XmlDocument
         XMLRoot = Nothing
         XMLSubRoot = Nothing
-        Return Encoding.UTF8.GetString(XmlMs.GetBuffer())
+        ' The reader takes only the written bytes and drops a byte order mark.
+        Return New StreamReader(XmlMs).ReadToEnd()
 
     End Function
 
@@ -152,7 +154,7 @@ Public Class ClassXMLHandler
         Try
             XMLData.Load(filename)
             '-- Check: are we looking at a custom class file?
-            XMLRoot = XMLData.FirstChild
+            XMLRoot = XMLData.DocumentElement
             ' Only these two root names set RootID. Any other root leaves it as it was, and every
             ' later XPath query is built from it.
             If XMLRoot.Name = "CustomClass_4epc" Then RootID = "ClassControl"
@@ -166,7 +168,7 @@ Public Class ClassXMLHandler
         Try
             XMLData.LoadXml(xml)
             '-- Check: are we looking at a custom class file?
-            XMLRoot = XMLData.FirstChild
+            XMLRoot = XMLData.DocumentElement
             If XMLRoot.Name = "CustomClass_4epc" Then RootID = "ClassControl"
             If XMLRoot.Name = "CustomPower_4epc" Then RootID = "PowerControl"
         Catch

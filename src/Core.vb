@@ -73,7 +73,7 @@ Module Core
         Dim FS As FileStream
         Dim RS As StreamReader
         Dim tLoadList As New List(Of String)
-        If My.Computer.FileSystem.FileExists(filename) Then FS = New FileStream(filename, FileMode.Open) Else Return Nothing
+        If My.Computer.FileSystem.FileExists(filename) Then FS = New FileStream(filename, FileMode.Open, FileAccess.Read) Else Return Nothing
         RS = New StreamReader(FS)
         While RS.EndOfStream = False
             Dim ln As String = RS.ReadLine
@@ -238,6 +238,9 @@ Module Core
         bmp2.SetResolution(72.0F, 72.0F)
         Dim g = Graphics.FromImage(bmp2)
         g.DrawImageUnscaled(bmp, New Point(-10, -15))
+        g.Dispose()
+        bmp.Dispose()
+        HTML_WB.Dispose()
 
         Return bmp2
     End Function
@@ -279,7 +282,7 @@ Module Core
         Dim tPower As New ClassXMLHandler
         tPower.Load(filename)
 
-        If tPower.LoadError = False Or PowerHTML Is Nothing Or powercss Is Nothing Then
+        If tPower.LoadError = False And PowerHTML IsNot Nothing And powercss IsNot Nothing Then
             ' Each control fills its own placeholders in the running HTML, so the registration
             ' order is the order in which replacements happen.
             For Each pc As PowerControl In PowerControls

@@ -7,11 +7,11 @@ Public Class PowerCardCreator
   End Sub
 
   ''' <summary>
-  ''' Always removes index 0, because the collection shrinks with each removal.
+  ''' Always disposes index 0, which removes it, because the collection shrinks with each removal.
   ''' </summary>
   Public Sub DoNew()
     Do While flp_Powers.Controls.Count > 0
-      flp_Powers.Controls.RemoveAt(0)
+      flp_Powers.Controls(0).Dispose()
     Loop
     cb_ExportFormat.Text = "HTML"
   End Sub
@@ -38,8 +38,8 @@ Public Class PowerCardCreator
   End Sub
 
   ''' <summary>
-  ''' Returns Nothing when the file fails to load, so callers must check the result before adding
-  ''' it.
+  ''' Returns Nothing when the file fails to load or its card can't be made from the template, so
+  ''' callers must check the result before adding it.
   ''' </summary>
   Function CreateFetchedPowerControl(ByVal filename As String) As Label
     Dim tpp As New ClassXMLHandler
@@ -62,6 +62,7 @@ Public Class PowerCardCreator
       ' read these indexes. The HTML uses the template current at load time, so loading a new
       ' template later does not change this label.
       fControl.Tag = New String() {Core.PowerXMLToPowerCardHTML(filename, cardtemplate), Core.GetPowerXML(filename)}
+      If fControl.Tag(0) Is Nothing Then Return Nothing
       fControl.ForeColor = Color.White
       fControl.BorderStyle = BorderStyle.FixedSingle
       fControl.Margin = New Padding(4, 0, 0, 4)

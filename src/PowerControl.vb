@@ -39,9 +39,9 @@ Public Class PowerControl : Inherits UserControl
         Dim ctrl As Control
 
         If Me.isDisabled = True Then
-            Me.DoNotUse = False
             ' If the required control is not enabled, the panel stays disabled.
             If Core.RequiredControlIsEnabled(Me.RequiresControl) Then
+                Me.DoNotUse = False
                 Me.isDisabled = False
                 Me.btn_Active.Text = "Disable"
 

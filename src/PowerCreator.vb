@@ -28,7 +28,7 @@ Public Class PowerCreator
         wb_PowerHTML.DocumentText = ""
 
         While flp_PowerControls.Controls.Count > 0
-            flp_PowerControls.Controls.RemoveAt(0)
+            flp_PowerControls.Controls(0).Dispose()
         End While
 
         ' Size and configure each control to the panel width, then fill the panel from
@@ -83,7 +83,7 @@ Public Class PowerCreator
     Private Sub LoadPowerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoadPowerToolStripMenuItem.Click
         Dim ofd As System.Windows.Forms.OpenFileDialog = New OpenFileDialog
         ofd.Filter = "4th Edition Power (*.4ep)|*.4ep|All Files (*.*)|*.*"
-        ofd.ShowDialog()
+        If ofd.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         If ofd.FileName.Length > 0 And My.Computer.FileSystem.FileExists(ofd.FileName) Then
             'Start a blank new power
@@ -92,6 +92,10 @@ Public Class PowerCreator
             'Load the XML
             Dim power As ClassXMLHandler = New ClassXMLHandler
             power.Load(ofd.FileName)
+            If power.LoadError Then
+                MsgBox("An error occurred while trying to load the power.", MsgBoxStyle.Critical, Core.Application.Name)
+                Exit Sub
+            End If
 
             For Each pc As PowerControl In flp_PowerControls.Controls
                 pc.FromXML(power)
@@ -120,12 +124,12 @@ Public Class PowerCreator
                     My.Computer.FileSystem.DeleteFile(sfd.FileName)
                 End If
 
-                Dim stream As StreamWriter = New StreamWriter(sfd.FileName, True)
-                ' The saved copy renames quoted values starting with InternalPowerContainer to
-                ' PowerContainer; the preview keeps the internal names.
-                h = wb_PowerHTML.DocumentText.Replace("""InternalPowerContainer", """PowerContainer")
-                stream.Write(h)
-                stream.Close()
+                Using stream As StreamWriter = New StreamWriter(sfd.FileName, True)
+                    ' The saved copy renames quoted values starting with InternalPowerContainer to
+                    ' PowerContainer; the preview keeps the internal names.
+                    h = wb_PowerHTML.DocumentText.Replace("""InternalPowerContainer", """PowerContainer")
+                    stream.Write(h)
+                End Using
             Catch
                 MsgBox("An error occurred and the file could not be saved. Make sure you have read permissions and the drive is not full.", MsgBoxStyle.Critical)
             End Try

@@ -88,8 +88,8 @@ Public Class TargetHelper
             ' The larger of the two distances is used for both axes, so the preview is always a
             ' square centred on the start point.
             If size.X >= size.Y Then radius = size.X Else radius = size.Y
-            size.X = ((radius / 24) * 24)
-            size.Y = ((radius / 24) * 24)
+            size.X = ((radius \ 24) * 24)
+            size.Y = ((radius \ 24) * 24)
             ' For example, a radius of 48 gives a 96 by 96 rectangle.
             blastSquare = New Rectangle(mousePt.X - size.X, mousePt.Y - size.Y, size.X * 2, size.Y * 2)
 

@@ -7,6 +7,7 @@ Public Class TextHandler
 
     Public Sub NewText()
         Elements = New List(Of String)
+        TextFile = ""
     End Sub
 
     Public Sub AddElement(ByVal element As String)
@@ -39,7 +40,7 @@ Public Class TextHandler
 
         'Add some padding for readability
         Dim whitespace As Integer = TextFile.IndexOf(vbNewLine & " ")
-        While whitespace > 0
+        While whitespace >= 0
             Dim found As String = ""
             Dim i As Integer = whitespace + 2
 
@@ -48,7 +49,7 @@ Public Class TextHandler
             found = TextFile(i)
             While found = " "
                 i = i + 1
-                found = TextFile(i)
+                If i < TextFile.Length Then found = TextFile(i) Else found = ""
             End While
 
             TextFile = TextFile.Remove(whitespace + 2, i - (whitespace + 2))

@@ -288,6 +288,8 @@ Public Class ccPowers_PowerControl : Inherits Panel
             ' Copies the screen pixels where this control sits, so the proxy shows whatever is
             ' visible there.
             gr.CopyFromScreen(Me.Parent.PointToScreen(Me.Location), New Point(0, 0), Me.Size, CopyPixelOperation.SourceCopy)
+            gr.Dispose()
+            sourceControl.BackgroundImage.Dispose()
             sourceControl.BackgroundImage = didrag
             ClassCreatorWindow.DragActivate(sourceControl, Me)
         End If

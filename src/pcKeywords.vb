@@ -13,7 +13,7 @@ Public Class pcKeywords : Inherits PowerControl
         cb_Frequency.Items.Add("Encounter")
         cb_Frequency.Items.Add("Daily")
         ' Frequency is a drop-down list, so selecting index 0 means it never renders blank. Power
-        ' source gets no default, so its text starts empty.
+        ' source, a drop-down list too, gets its first entry from ListToComboBox below.
         cb_Frequency.SelectedIndex = 0
 
         cb_PowerSource.Items.Add("Martial")

@@ -33,8 +33,11 @@ Public Class CardTests
         File.WriteAllText(Path.Combine(Folder, "plain.css"), "p { color: red; }")
         Assert.Equal(Folder & "\plain.css", Core.GetCSSFileName(template))
         Assert.Null(Core.GetCSSFileName("nodot"))
-        Dim card As String = Core.PowerXMLToPowerCardHTML(SavePower("Fire Bolt", "Daily"), template)
+        Dim power As String = SavePower("Fire Bolt", "Daily")
+        Dim card As String = Core.PowerXMLToPowerCardHTML(power, template)
         Assert.Equal("<head><style type=""text/css"">p { color: red; }</style></head>" & vbCrLf & "<p class=""Daily"">Fire Bolt: Intelligence + 2 vs. Reflex</p>", card)
+        File.Delete(Path.Combine(Folder, "plain.css"))
+        Assert.Null(Core.PowerXMLToPowerCardHTML(power, template))
     End Sub
 
     <Fact>
@@ -67,6 +70,12 @@ Public Class CardTests
         Assert.DoesNotContain("%%", written)
         Assert.DoesNotContain("<", written)
         Assert.DoesNotContain(vbCrLf & " ", written)
+
+        export.NewText()
+        export.AddElement(Core.GetPowerXML(SavePower("Frost Ray", "Encounter")))
+        export.BuildText()
+        export.SaveText(saved)
+        Assert.DoesNotContain("Fire Bolt", IO.File.ReadAllText(saved))
     End Sub
 
     ''' <summary>

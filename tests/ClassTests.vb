@@ -96,13 +96,18 @@ Public Class ClassTests
         FillSections()
         DragIntoLevel(SavePower("Fire Bolt", "At-Will"), "Features")
         DragIntoLevel(SavePower("Fire Storm", "Daily"), "Level 5")
+        ' A power file that starts with an XML declaration, as a text editor may write it.
+        Dim ray As String = SavePower("Flame Ray", "At-Will")
+        IO.File.WriteAllText(ray, "<?xml version=""1.0"" encoding=""utf-8""?>" & vbCrLf & IO.File.ReadAllText(ray))
+        DragIntoLevel(ray, "Level 5")
         Dim file As String = Path.Combine(Folder, "pyromancer.4ec")
         Dim xh As New ClassXMLHandler
         xh.Initialise(True, False)
         For Each c As ClassControl In Window.flp_ClassControls.Controls
             xh = c.ToXML(xh)
         Next
-        xh.Commit(file)
+        Dim saved As String = xh.Commit(file)
+        Assert.Equal(IO.File.ReadAllText(file), saved)
 
         Window.DoNew()
         Dim loaded As New ClassXMLHandler
@@ -122,7 +127,7 @@ Public Class ClassTests
         Assert.Equal({"Arcana", "History"}, Section(Of ccSkills).clb_Skills.CheckedItems.Cast(Of String))
         Assert.Equal(3D, Section(Of ccSkills).nup_TrainedSkills.Value)
         Assert.Equal({"Fire Bolt"}, PowersIn("Features").Select(Function(p) PowerName(p.XML)))
-        Assert.Equal({"Fire Storm"}, PowersIn("Level 5").Select(Function(p) PowerName(p.XML)))
+        Assert.Equal({"Flame Ray", "Fire Storm"}, PowersIn("Level 5").Select(Function(p) PowerName(p.XML)))
         Assert.Empty(PowersIn("Level 1"))
         Window.Hide()
     End Sub

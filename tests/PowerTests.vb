@@ -92,6 +92,15 @@ Public Class PowerTests
     End Sub
 
     <Fact>
+    Sub ListFileIsReadWhileAnotherProgramHasItOpen()
+        Dim list As String = Path.Combine(Folder, "PowerSources.txt")
+        File.WriteAllText(list, "// more sources" & vbCrLf & "Far Realm" & vbCrLf)
+        Using reader As New FileStream(list, FileMode.Open, FileAccess.Read, FileShare.Read)
+            Assert.Equal({"Far Realm"}, Core.GetListFromTextFile(list))
+        End Using
+    End Sub
+
+    <Fact>
     Sub KeywordLineMarksTheFrequencyOnlyWhenThereAreKeywords()
         Dim keywords As New pcKeywords
         Const line As String = "%%PowerFrequency%%|%%PowerKeywordsMajor%%|%%PowerKeywordsMinor%%"
