@@ -187,9 +187,9 @@ Partial Public Class ccPowers : Inherits ClassControl
     End Function
     Private Sub flp_Powers_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles flp_Powers.MouseDown
         If ClassCreatorWindow.DragTimer.Enabled Then
-            Dim XML As String = ClassCreatorWindow.DragPanel.Tag(0)
-            Dim HTML As String = ClassCreatorWindow.DragPanel.Tag(1)
-            Dim newPower As ccPowers_PowerControl = New ccPowers_PowerControl(XML, HTML)
+            Dim HTML As String = ClassCreatorWindow.DragPanel.Tag(0)
+            Dim XML As String = ClassCreatorWindow.DragPanel.Tag(1)
+            Dim newPower As ccPowers_PowerControl = New ccPowers_PowerControl(HTML, XML)
             flp_Powers.Controls.Add(newPower)
             ClassCreatorWindow.DragDeactivate()
             SortPowers()
