@@ -57,8 +57,7 @@ Partial Public Class ccPowers : Inherits ClassControl
         Dim xmld As List(Of String) = XMLBuilder.GetPowerControlArrayData(Me.ccName)
         For Each xmlS As String In xmld
             Dim H As String = PowerXMLToPowerHTML_NoFile(xmlS, False)
-            Dim X As String = xmlS
-            Dim PC As New ccPowers_PowerControl(H, X)
+            Dim PC As New ccPowers_PowerControl(H, xmlS)
             flp_Powers.Controls.Add(PC)
         Next
         ' Only a panel that loaded at least one power is switched on.
@@ -257,7 +256,6 @@ Public Class ccPowers_PowerControl : Inherits Panel
         If e.Button = Windows.Forms.MouseButtons.Right Then
             If Me.IsActive Then
                 Me.IsActive = False
-                Dim X As Rectangle = wb_Power.Document.Body.ScrollRectangle
                 Me.Height = 36
             Else
                 Me.IsActive = True
@@ -266,31 +264,24 @@ Public Class ccPowers_PowerControl : Inherits Panel
                 Me.Width = X.Width + 26
             End If
         ElseIf e.Button = Windows.Forms.MouseButtons.Left And ClassCreatorWindow.DragTimer.Enabled = False Then
-            Dim sourceControl As Control = New PictureBox
-            Dim tmrsrc As Timer = New Timer
-            sourceControl.Width = Me.Width - 0
+            Dim sourceControl As New PictureBox
+            sourceControl.Width = Me.Width
             sourceControl.Padding = New Padding(0, 0, 0, 0)
-            DirectCast(sourceControl, PictureBox).Height = 36
-            DirectCast(sourceControl, PictureBox).BorderStyle = BorderStyle.FixedSingle
-            sourceControl.BackgroundImage = New Bitmap(Me.Width, Me.Height)
-            Dim didrag As New Bitmap(Me.Width, Me.Height)
+            sourceControl.Height = 36
+            sourceControl.BorderStyle = BorderStyle.FixedSingle
+            Dim dragImage As New Bitmap(Me.Width, Me.Height)
             sourceControl.BackColor = Color.Green
             Dim X(1) As String
             X(0) = Me.wb_Power.DocumentText
             X(1) = _XML
             ' The drag proxy carries the HTML at index 0 and the XML at index 1.
             sourceControl.Tag = X
-            Dim pragrab As Point = Me.Bounds.Location
-            pragrab.X -= 3
-            pragrab.Y -= 3
-            Dim r As New Rectangle(pragrab, Me.Size)
-            Dim gr As Graphics = Graphics.FromImage(didrag)
+            Dim gr As Graphics = Graphics.FromImage(dragImage)
             ' Copies the screen pixels where this control sits, so the proxy shows whatever is
             ' visible there.
             gr.CopyFromScreen(Me.Parent.PointToScreen(Me.Location), New Point(0, 0), Me.Size, CopyPixelOperation.SourceCopy)
             gr.Dispose()
-            sourceControl.BackgroundImage.Dispose()
-            sourceControl.BackgroundImage = didrag
+            sourceControl.BackgroundImage = dragImage
             ClassCreatorWindow.DragActivate(sourceControl, Me)
         End If
     End Sub
