@@ -107,7 +107,7 @@ Partial Public Class ccPowers : Inherits ClassControl
     Public Overrides Function ToHTML(ByVal tHTML As String) As String
         Dim wip As String = My.Resources.classpowerstemplate
         Dim wipAtWill As String = My.Resources.powerboxtemplate
-        Dim wipPowers As String = My.Resources.powerboxtemplate
+        Dim wipEncounterPowers As String = My.Resources.powerboxtemplate
         Dim wipDailyPowers As String = My.Resources.powerboxtemplate
         Dim AtWillResult As String = ""
         Dim EncounterResult As String = ""
@@ -122,9 +122,9 @@ Partial Public Class ccPowers : Inherits ClassControl
         End If
         wipAtWill = wipAtWill.Replace("%%Powers%%", AtWillResult)
 
-        If EncounterResult.Length = 0 Then : wipPowers = ""
+        If EncounterResult.Length = 0 Then : wipEncounterPowers = ""
         End If
-        wipPowers = wipPowers.Replace("%%Powers%%", EncounterResult)
+        wipEncounterPowers = wipEncounterPowers.Replace("%%Powers%%", EncounterResult)
 
         If DailyResult.Length = 0 Then : wipDailyPowers = ""
         End If
@@ -148,12 +148,12 @@ Partial Public Class ccPowers : Inherits ClassControl
         If Me.ccName = "Features" Then : pltxt = ""
         Else : pltxt = Me.ccName + " Encounter Powers"
         End If
-        If wipPowers.Length = 0 Then 'remove 'X encounter powers' header
-            wipPowers = wipPowers.Replace("%%PowersLevelFrequency%%", "")
+        If wipEncounterPowers.Length = 0 Then 'remove 'X encounter powers' header
+            wipEncounterPowers = wipEncounterPowers.Replace("%%PowersLevelFrequency%%", "")
             wip = wip.Replace("%%EncounterPowers%%", "")
         Else
-            wipPowers = wipPowers.Replace("%%PowersLevelFrequency%%", pltxt)
-            wip = wip.Replace("%%EncounterPowers%%", wipPowers)
+            wipEncounterPowers = wipEncounterPowers.Replace("%%PowersLevelFrequency%%", pltxt)
+            wip = wip.Replace("%%EncounterPowers%%", wipEncounterPowers)
         End If
 
         If Me.ccName = "Features" Then : pltxt = ""
