@@ -62,8 +62,8 @@ Public Class ClassCreator
                c.ccName <> "Key abilities" And _
                c.ccName <> "Armour and weapon proficiencies and implements" And _
                c.ccName <> "Skills" And _
-               c.ccname <> "Defense bonuses" And _
-               c.ccname <> "Hit points and healing surges" Then
+               c.ccName <> "Defense bonuses" And _
+               c.ccName <> "Hit points and healing surges" Then
                 c.ToggleActive()
             End If
         Next
@@ -91,7 +91,7 @@ Public Class ClassCreator
         End If
     End Sub
 
-    Private Sub flp_PowersScraps_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles flp_PowerScraps.MouseDown
+    Private Sub flp_PowerScraps_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles flp_PowerScraps.MouseDown
         If ClassCreatorWindow.DragTimer.Enabled Then
             Dim powerControl As ccPowers_PowerControl
             ' Tag(0) holds the power HTML and Tag(1) its XML, in constructor order. The copy is
