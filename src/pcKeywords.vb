@@ -93,17 +93,17 @@ Public Class pcKeywords : Inherits PowerControl
 
 
     Public Overrides Function ToHTML(ByVal tHTML As String) As String
-        Dim miNRG As String = GatherMinorKeywords()
+        Dim minorKeywords As String = GatherMinorKeywords()
 
         tHTML = tHTML.Replace("%%PowerFrequencyCSS%%", cb_Frequency.Text)
 
         ' Any keyword marks the frequency with " *". An empty power source also counts as a source
         ' here, since only "No power source" is excluded.
-        If cb_PowerSource.Text <> "No power source" Or miNRG.Length > 0 Then
+        If cb_PowerSource.Text <> "No power source" Or minorKeywords.Length > 0 Then
             tHTML = tHTML.Replace("%%PowerFrequency%%", cb_Frequency.Text & " *")
             If cb_PowerSource.Text = "No power source" Then
                 tHTML = tHTML.Replace("%%PowerKeywordsMajor%%", "")
-            ElseIf miNRG.Length = 0 Then
+            ElseIf minorKeywords.Length = 0 Then
                 tHTML = tHTML.Replace("%%PowerKeywordsMajor%%", cb_PowerSource.Text)
             Else
                 ' The major part carries the separator itself, e.g. Arcane with Fire gives
@@ -111,10 +111,10 @@ Public Class pcKeywords : Inherits PowerControl
                 tHTML = tHTML.Replace("%%PowerKeywordsMajor%%", cb_PowerSource.Text & ", ")
             End If
 
-            If miNRG.Length = 0 Then
+            If minorKeywords.Length = 0 Then
                 tHTML = tHTML.Replace("%%PowerKeywordsMinor%%", "")
             Else
-                tHTML = tHTML.Replace("%%PowerKeywordsMinor%%", miNRG)
+                tHTML = tHTML.Replace("%%PowerKeywordsMinor%%", minorKeywords)
             End If
         Else
             tHTML = tHTML.Replace("%%PowerFrequency%%", cb_Frequency.Text)
