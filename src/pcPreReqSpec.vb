@@ -13,32 +13,32 @@ Public Class pcPreReqSpec : Inherits PowerControl
     Public Overrides Function ToHTML(ByVal tHTML As String) As String
 
         'Requirement
-        Dim preReqStr As String = "Requirement:"
-        Dim preReq As String = ""
-        Dim preReqD As String = ""
+        Dim reqStr As String = "Requirement:"
+        Dim req As String = ""
+        Dim reqD As String = ""
         ' The label and divider are emitted only with text, so an empty field leaves no stray
         ' label or line break in the card.
         If txt_Requirement.Text.Length > 0 Then
-            preReq = txt_Requirement.Text
+            req = txt_Requirement.Text
+            reqD = "<br/>"
+        Else : reqStr = ""
+        End If
+        tHTML = tHTML.Replace("%%PowerRequirementLabel%%", reqStr)
+        tHTML = tHTML.Replace("%%PowerRequirement%%", req)
+        tHTML = tHTML.Replace("%%DividerRequirement%%", reqD)
+
+        'Prereq
+        Dim preReqStr As String = "Prerequisite:"
+        Dim preReq As String = ""
+        Dim preReqD As String = ""
+        If txt_Prerequisite.Text.Length > 0 Then
+            preReq = txt_Prerequisite.Text
             preReqD = "<br/>"
         Else : preReqStr = ""
         End If
-        tHTML = tHTML.Replace("%%PowerRequirementLabel%%", preReqStr)
-        tHTML = tHTML.Replace("%%PowerRequirement%%", preReq)
-        tHTML = tHTML.Replace("%%DividerRequirement%%", preReqD)
-
-        'Prereq
-        Dim preReStr As String = "Prerequisite:"
-        Dim preRe As String = ""
-        Dim preReD As String = ""
-        If txt_Prerequisite.Text.Length > 0 Then
-            preRe = txt_Prerequisite.Text
-            preReD = "<br/>"
-        Else : preReStr = ""
-        End If
-        tHTML = tHTML.Replace("%%PowerPrerequisiteLabel%%", preReStr)
-        tHTML = tHTML.Replace("%%PowerPrerequisite%%", preRe)
-        tHTML = tHTML.Replace("%%DividerPrerequisite%%", preReD)
+        tHTML = tHTML.Replace("%%PowerPrerequisiteLabel%%", preReqStr)
+        tHTML = tHTML.Replace("%%PowerPrerequisite%%", preReq)
+        tHTML = tHTML.Replace("%%DividerPrerequisite%%", preReqD)
 
         'Special
         Dim bxLabel = "Special:"
@@ -79,30 +79,30 @@ Public Class pcPreReqSpec : Inherits PowerControl
     Public Overrides Function ToText(ByVal tString As String) As String
 
         'Requirement
-        Dim preReqStr As String = "Requirement:"
+        Dim reqStr As String = "Requirement:"
+        Dim req As String = ""
+        Dim reqD As String = ""
+        If txt_Requirement.Text.Length > 0 Then
+            req = txt_Requirement.Text
+            reqD = vbCrLf
+        Else : reqStr = ""
+        End If
+        tString = tString.Replace("%%PowerRequirementLabel%%", reqStr)
+        tString = tString.Replace("%%PowerRequirement%%", req)
+        tString = tString.Replace("%%DividerRequirement%%", reqD)
+
+        'Prereq
+        Dim preReqStr As String = "Prerequisite:"
         Dim preReq As String = ""
         Dim preReqD As String = ""
-        If txt_Requirement.Text.Length > 0 Then
-            preReq = txt_Requirement.Text
+        If txt_Prerequisite.Text.Length > 0 Then
+            preReq = txt_Prerequisite.Text
             preReqD = vbCrLf
         Else : preReqStr = ""
         End If
-        tString = tString.Replace("%%PowerRequirementLabel%%", preReqStr)
-        tString = tString.Replace("%%PowerRequirement%%", preReq)
-        tString = tString.Replace("%%DividerRequirement%%", preReqD)
-
-        'Prereq
-        Dim preReStr As String = "Prerequisite:"
-        Dim preRe As String = ""
-        Dim preReD As String = ""
-        If txt_Prerequisite.Text.Length > 0 Then
-            preRe = txt_Prerequisite.Text
-            preReD = vbCrLf
-        Else : preReStr = ""
-        End If
-        tString = tString.Replace("%%PowerPrerequisiteLabel%%", preReStr)
-        tString = tString.Replace("%%PowerPrerequisite%%", preRe)
-        tString = tString.Replace("%%DividerPrerequisite%%", preReD)
+        tString = tString.Replace("%%PowerPrerequisiteLabel%%", preReqStr)
+        tString = tString.Replace("%%PowerPrerequisite%%", preReq)
+        tString = tString.Replace("%%DividerPrerequisite%%", preReqD)
 
         'Special
         Dim bxLabel = "Special:"
