@@ -50,10 +50,10 @@ Public Class PowerCardCreator
       ' Name is changed before each lookup and is left as cb_Frequency afterwards.
       Dim fTitle As String = tpp.GetDataStringForControl("General", fControl)
       fControl.Name = "txt_Class"
-      Dim fColumn As String = tpp.GetDataStringForControl("General", fControl)
+      Dim fClass As String = tpp.GetDataStringForControl("General", fControl)
       fControl.Name = "cb_Frequency"
       Dim fFreq As String = tpp.GetDataStringForControl("Keywords", fControl)
-      fControl.Text = fColumn & " " & fTitle
+      fControl.Text = fClass & " " & fTitle
       fControl.AutoSize = False
       fControl.TextAlign = ContentAlignment.MiddleCenter
       fControl.Height = 40
