@@ -358,9 +358,9 @@ Public Class pcAttackPrimary
         ReturnHTML = ReturnHTML.Replace("%%PowerAttack%%", pAttack)
 
         '   %%PowerHitStyle%%
-        Dim pHitStyle As String = " Alternate"
+        Dim pBoxStyle As String = " Alternate"
         If WhichAttack.Length > 0 Then
-            pHitStyle &= "NonPrimary"
+            pBoxStyle &= "NonPrimary"
         End If
 
         '   %%PowerHitDetail%%
@@ -375,7 +375,7 @@ Public Class pcAttackPrimary
         If pHitDetailT.Length = 0 Or cb_NotAnAttack.Checked Then
             pHitDetail = "" ' RemoveThisLine
         Else
-            pHitDetail = pHitDetail.Replace("%%BoxStyle%%", pHitStyle)
+            pHitDetail = pHitDetail.Replace("%%BoxStyle%%", pBoxStyle)
             pHitDetail = pHitDetail.Replace("%%BoxLabel%%", pHitDetailL)
             pHitDetail = pHitDetail.Replace("%%BoxText%%", pHitDetailT)
         End If
@@ -384,9 +384,9 @@ Public Class pcAttackPrimary
         '   %%PowerMissD%%
         Dim pMissD As String
         ' The miss box uses the plain style, or " NonPrimary" for a named attack.
-        pHitStyle = " "
+        pBoxStyle = " "
         If WhichAttack.Length > 0 Then
-            pHitStyle &= "NonPrimary"
+            pBoxStyle &= "NonPrimary"
         End If
         Dim pMissDT As String = Core.CRtoBR(txt_Miss.Text)
         Dim pMissDL As String = "Miss:"
@@ -397,7 +397,7 @@ Public Class pcAttackPrimary
         If pMissDT.Length = 0 Or cb_NotAnAttack.Checked Then
             pMissD = "" ' RemoveThisLine
         Else
-            pMissD = pMissD.Replace("%%BoxStyle%%", pHitStyle)
+            pMissD = pMissD.Replace("%%BoxStyle%%", pBoxStyle)
             pMissD = pMissD.Replace("%%BoxLabel%%", pMissDL)
             pMissD = pMissD.Replace("%%BoxText%%", pMissDT)
         End If
@@ -415,18 +415,18 @@ Public Class pcAttackPrimary
         ' plain box and gets Alternate. With no miss box on an attack, it follows the
         ' Alternate hit box and gets plain. A non-attack has neither box and gets Alternate.
         If pMissD.Length = 0 And Not cb_NotAnAttack.Checked Then
-            pHitStyle = " "
+            pBoxStyle = " "
         Else
-            pHitStyle = " Alternate"
+            pBoxStyle = " Alternate"
         End If
         If WhichAttack.Length > 0 Then
-            pHitStyle &= "NonPrimary"
+            pBoxStyle &= "NonPrimary"
         End If
         ' The effect box is kept for non-attacks too; only empty text removes it.
         If pEffectT.Length = 0 Then
             pEffect = "" ' RemoveThisLine
         Else
-            pEffect = pEffect.Replace("%%BoxStyle%%", pHitStyle)
+            pEffect = pEffect.Replace("%%BoxStyle%%", pBoxStyle)
             pEffect = pEffect.Replace("%%BoxLabel%%", pEffectL)
             pEffect = pEffect.Replace("%%BoxText%%", pEffectT)
         End If
