@@ -39,9 +39,9 @@ Public Class ClassXMLHandler
         XMLRoot.AppendChild(XMLSubRoot)
     End Sub
 
-    Public Sub AddClassControl(ByVal pcName As String)
+    Public Sub AddClassControl(ByVal ccName As String)
         XMLSubRoot = XMLData.CreateElement("ClassControl")
-        XMLSubRoot.SetAttribute("id", pcName)
+        XMLSubRoot.SetAttribute("id", ccName)
         XMLRoot.AppendChild(XMLSubRoot)
     End Sub
 
@@ -82,7 +82,6 @@ Public Class ClassXMLHandler
         ' ImportNode deep-copies the node into this document, because a node owned by txr cannot
         ' be appended here directly.
         XMLSubRoot.AppendChild(XMLData.ImportNode(ptr, True))
-        Return
     End Sub
 
     Public Sub AddControlDataString(ByVal Control As Control)
