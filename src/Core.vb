@@ -303,11 +303,11 @@ Module Core
     ''' </summary>
     Private Function GrabTextFromFile(ByVal filename As String) As String
         Dim tResponse As String = ""
-        Dim FS As StreamReader
+        Dim RS As StreamReader
         Try
-            FS = New StreamReader(filename)
-            tResponse = FS.ReadToEnd
-            FS.Close()
+            RS = New StreamReader(filename)
+            tResponse = RS.ReadToEnd
+            RS.Close()
             Return tResponse
         Catch
             'couldn't open the template!!
