@@ -113,9 +113,9 @@ Public Class ClassControl
         ' the 32-pixel title bar.
         Height += pn_TitleBar.Height
 
-        For Each Component As Control In Controls
-            If Not Component Is pn_TitleBar Then
-                Component.Top += pn_TitleBar.Height
+        For Each iControl As Control In Controls
+            If Not iControl Is pn_TitleBar Then
+                iControl.Top += pn_TitleBar.Height
             End If
         Next
 
