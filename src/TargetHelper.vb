@@ -93,20 +93,20 @@ Public Class TargetHelper
             ' For example, a radius of 48 gives a 96 by 96 rectangle.
             blastSquare = New Rectangle(mousePt.X - size.X, mousePt.Y - size.Y, size.X * 2, size.Y * 2)
 
-            For Each Control As Control In pn_Board.Controls
+            For Each square As Control In pn_Board.Controls
                 ' The colour checks skip squares already in the right state, so each move only
                 ' repaints squares that change.
-                If blastSquare.IntersectsWith(Control.Bounds) And Control.BackColor <> Color.Red Then
-                    If Control.Name = "Player" Then
-                        Control.BackColor = Color.Yellow
+                If blastSquare.IntersectsWith(square.Bounds) And square.BackColor <> Color.Red Then
+                    If square.Name = "Player" Then
+                        square.BackColor = Color.Yellow
                     Else
-                        Control.BackColor = Color.Red
+                        square.BackColor = Color.Red
                     End If
-                ElseIf (blastSquare.IntersectsWith(Control.Bounds) = False And Control.BackColor <> Color.White) Then
-                    If Control.Name = "Player" Then
-                        Control.BackColor = Color.Green
+                ElseIf (blastSquare.IntersectsWith(square.Bounds) = False And square.BackColor <> Color.White) Then
+                    If square.Name = "Player" Then
+                        square.BackColor = Color.Green
                     Else
-                        Control.BackColor = Color.White
+                        square.BackColor = Color.White
                     End If
                 End If
             Next
@@ -146,11 +146,11 @@ Public Class TargetHelper
             radius.Y = Math.Abs(mousePt.Y - size.Y)
             blastSquare = New Rectangle(mousePt.X - (radius.X / 2), mousePt.Y - (radius.Y / 2), radius.X * 2, radius.Y * 2)
 
-            For Each Control As Control In pn_Board.Controls
-                If blastSquare.IntersectsWith(Control.Bounds) And Control.BackColor <> Color.Red Then
-                    Control.BackColor = Color.Red
-                ElseIf (blastSquare.IntersectsWith(Control.Bounds) = False And Control.BackColor <> Color.White) Then
-                    Control.BackColor = Color.White
+            For Each square As Control In pn_Board.Controls
+                If blastSquare.IntersectsWith(square.Bounds) And square.BackColor <> Color.Red Then
+                    square.BackColor = Color.Red
+                ElseIf (blastSquare.IntersectsWith(square.Bounds) = False And square.BackColor <> Color.White) Then
+                    square.BackColor = Color.White
                 End If
             Next
         End If
